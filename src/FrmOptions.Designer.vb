@@ -1136,7 +1136,7 @@ Partial Class FrmOptions
         '
         Me.cbFontSize.Font = New System.Drawing.Font("Verdana", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cbFontSize.FormattingEnabled = True
-        Me.cbFontSize.Items.AddRange(New Object() {"8.25", "9.75", "11.25"})
+        Me.cbFontSize.Items.AddRange(New Object() {"Small", "Medium", "Large"})
         Me.cbFontSize.Location = New System.Drawing.Point(286, 105)
         Me.cbFontSize.Name = "cbFontSize"
         Me.cbFontSize.Size = New System.Drawing.Size(121, 32)

@@ -83,7 +83,7 @@ Public Class FrmOptions
         ' The rescan timer accepts whole numbers from 1 to 99999, so the CInt in SaveOption cannot
         ' overflow.
         MValidator.AddInteger(txtRescanResetTimer, App.Configuration.RescanResetTmr, 1, 99999, False, False)
-        ' A stored font size that matches none of the items "8.25", "9.75" or "11.25" leaves
+        ' A stored font size that matches none of the items "Small", "Medium" or "Large" leaves
         ' nothing selected.
         cbFontSize.SelectedItem = App.Configuration.View_Font_Size
         cbEnableVerboseLogging.Checked = App.Configuration.VerboseLoggingEnabled

@@ -26,7 +26,7 @@ Public Class FrmMain
     '////////////////////////////////////////////////////////////////////
     '//// List of bad tags
     '////////////////////////////////////////////////////////////////////
-    Protected mBadTagList As List(Of LLRPControl.TagActivity)
+    Protected mBadTagList As New List(Of LLRPControl.TagActivity)
 
 
 #End Region
@@ -39,11 +39,11 @@ Public Class FrmMain
     Private mCoreCtrl As RenleTro.CabineTrack.Syritec.Core.CoreClientControl
     Private mCoreCtrlAuthenticated As Boolean
     Private gblCoreStatus As Boolean
-    Private gblCoreActivities As ArrayList
+    Private gblCoreActivities As New ArrayList
     ''' <summary>
     ''' Filled by tmrPrepTagsForCore, then sent and replaced by tmrCoreCall.
     ''' </summary>
-    Private ObservationList As List(Of RenleTro.CabineTrack.Syritec.Core.Observation)
+    Private ObservationList As New List(Of RenleTro.CabineTrack.Syritec.Core.Observation)
     Private mResetTmr As Boolean
     Private lastFinish As String
     Private dataFontSize As Single
@@ -67,6 +67,8 @@ Public Class FrmMain
         RestoreWindowState()
 
         ' Initialization Code should be implemented here, such as Control Initialization, OpenConnection, etc.
+        If Not EventLog.SourceExists(EVENTLOGGER_SOURCE) Then EventLog.CreateEventSource(EVENTLOGGER_SOURCE, EVENTLOGGER_LOGNAME)
+        elog = New EventLog(EVENTLOGGER_LOGNAME) With {.Source = EVENTLOGGER_SOURCE}
         AppLogger.Add(New WindowsEventLogLogger(LogLevel.Verbose, EVENTLOGGER_SOURCE, "[1966]"))
         Try
             If App.Configuration.VerboseLoggingEnabled Then AppLogger.Add(New FileLogger(LogLevel.Debug)) Else AppLogger.Add(New FileLogger())
@@ -109,6 +111,7 @@ Public Class FrmMain
 
     Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
         MyBase.OnFormClosing(e)
+        SaveWindowState()
         ' Core first, then tag manager, then reader. Each teardown sleeps on the UI thread, so
         ' closing can take around 9 s.
         tear_Down_Core()
@@ -398,8 +401,13 @@ Public Class FrmMain
             dgvScrollBar.Maximum = dgvTagItems.RowCount + 3
         End If
         tmrPortalReset.Enabled = False
-        Dim resetSeconds As Long = CLng(TimeSpan.ParseExact(App.Configuration.Portal_Reset_Count, New String() {"[2378]", "[2394]"}, CultureInfo.InvariantCulture).TotalSeconds)
-        tmrPortalReset.Interval = Integer.Parse(CStr(resetSeconds)) * 1000
+        ' A text that matches neither format is logged and leaves the designer Interval.
+        Try
+            Dim resetSeconds As Long = CLng(TimeSpan.ParseExact(App.Configuration.Portal_Reset_Count, New String() {"[2378]", "[2394]"}, CultureInfo.InvariantCulture).TotalSeconds)
+            tmrPortalReset.Interval = Integer.Parse(CStr(resetSeconds)) * 1000
+        Catch ex As Exception
+            AppLogger.LogMsg(LogLevel.RuntimeError, "FrmMain.RestoreWindowState", ex)
+        End Try
         lblTagCount.Text = String.Format(lblTagCount.Tag.ToString(), 0)
         lblTagCount.Left = CInt(Me.Width / 2 - lblTagCount.Width / 2)
         lblDailyTagCount.Text = String.Format(lblDailyTagCount.Tag.ToString(), App.Configuration.Tags_Read_Count)
