@@ -104,6 +104,7 @@ Partial Class FrmMain
         Me.dgvTagItems.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         DataGridViewCellStyle5.Font = New System.Drawing.Font("Segoe UI", 26.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dgvTagItems.RowsDefaultCellStyle = DataGridViewCellStyle5
+        Me.dgvTagItems.RowTemplate.Height = 50
         Me.dgvTagItems.ScrollBars = System.Windows.Forms.ScrollBars.Horizontal
         Me.dgvTagItems.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvTagItems.Size = New System.Drawing.Size(1113, 537)
