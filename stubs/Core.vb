@@ -13,17 +13,17 @@ Namespace RenleTro.CabineTrack.Syritec.Core
     End Enum
 
     Public Class CoreAuthResponse
-        Public ReadOnly Property Code As ErrorCode
+        Private ReadOnly mCode As ErrorCode
         Public Property ErrMsg As String
 
         Public Sub New(code As ErrorCode, message As String)
-            Me.Code = code
+            mCode = code
             ErrMsg = message
         End Sub
 
         Public ReadOnly Property IsError As Boolean
             Get
-                Return Code <> ErrorCode.None
+                Return mCode <> ErrorCode.None
             End Get
         End Property
     End Class

@@ -27,8 +27,8 @@ Namespace MELLELIO.CabineTrack.TagStructure
     Public Class Tag128
         Inherits EpcTag
 
-        Public Const HexLength As Integer = 32
-        Public Const Header As String = "C5"
+        Private Const HexLength As Integer = 32
+        Private Const Header As String = "C5"
 
         Public ReadOnly Property TagType As Byte
         Public ReadOnly Property SeqId As UInteger
