@@ -102,6 +102,7 @@ Namespace RenleTro
             Dim parts As String() = address.Split(":"c)
             mHost = parts(0)
             If parts.Length > 1 Then mPort = Integer.Parse(parts(1))
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(sender, e) Shutdown()
         End Sub
 
         Public Sub SetRFIDConfig(readerMode As RFIDMode.RFIDModeIdentifier, session As RFIDMode.RFIDSession, searchMode As RFIDMode.RFIDSearchMode)
