@@ -77,9 +77,9 @@ Public Class FrmOptions
         ' value.
         MValidator.AddNotBlank(txtCoreEndpointName, App.Configuration.CoreEndPointName)
         MValidator.AddNotBlank(txtPortalName, App.Configuration.Portal_Name)
-        MValidator.AddCustomRegEx(txtTimeResetCounter, App.Configuration.Time_Reset_Count, "", False)
-        MValidator.AddCustomRegEx(txtPortalResetCounter, App.Configuration.Portal_Reset_Count, "", False)
-        MValidator.AddCustomRegEx(txtCoreCallDuration, App.Configuration.Core_Call_Duration, "", False)
+        MValidator.AddCustomRegEx(txtTimeResetCounter, App.Configuration.Time_Reset_Count, "^[0-9]{1,6}$", False)
+        MValidator.AddCustomRegEx(txtPortalResetCounter, App.Configuration.Portal_Reset_Count, "^[0-9]{1,6}$", False)
+        MValidator.AddCustomRegEx(txtCoreCallDuration, App.Configuration.Core_Call_Duration, "^[0-9]{1,6}$", False)
         ' The rescan timer accepts whole numbers from 1 to 99999, so the CInt in SaveOption cannot
         ' overflow.
         MValidator.AddInteger(txtRescanResetTimer, App.Configuration.RescanResetTmr, 1, 99999, False, False)
@@ -110,7 +110,8 @@ Public Class FrmOptions
         cbEnableAnt3.Checked = App.Configuration.Ant3Enabled
         cbEnableAnt4.Checked = App.Configuration.Ant4Enabled
 
-        MValidator.AddCustomRegEx(txtReaderIP, App.Configuration.Impinj_Reader_Address, "", False)
+        ' An IPv4 address, with a port where the reader does not listen on the LLRP port.
+        MValidator.AddCustomRegEx(txtReaderIP, App.Configuration.Impinj_Reader_Address, "^((25[0-5]|2[0-4][0-9]|1?[0-9]?[0-9])\.){3}(25[0-5]|2[0-4][0-9]|1?[0-9]?[0-9])(:[0-9]{1,5})?$", False)
 
     End Sub
 
@@ -217,8 +218,11 @@ Public Class FrmOptions
             mActivePanel = p
 
             ' When the call comes from the validator, no button is passed, so the menu button is
-            ' found from the panel name instead.
-            If mButton Is Nothing Then mButton = GetControlByName(tlpMenu, GetButtonNameFromPanel(p))
+            ' found from the panel name instead, and highlighted as a click would.
+            If mButton Is Nothing Then
+                mButton = GetControlByName(tlpMenu, GetButtonNameFromPanel(p))
+                UpdateMenuButtons(mButton)
+            End If
 
             If mButton IsNot Nothing Then
                 lblOptionName.Text = mButton.Text & " Options"
@@ -276,6 +280,7 @@ Public Class FrmOptions
 
         ElseIf Not MValidator.IsControlValid(txtRescanResetTimer) Then
             BigMessageBox.Show("The number of milliseconds required for a rescan must be an integer greater than zero.", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            tbcPanels.SelectedTab = tbcPanels.TabPages("tabGeneral")
             txtRescanResetTimer.Select()
 
         ElseIf Not MValidator.IsControlValid(txtCoreCallDuration) Then

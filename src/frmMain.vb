@@ -62,7 +62,7 @@ Public Class FrmMain
 
 
     Protected Overrides Sub OnLoad(e As EventArgs)
-        If App.Configuration.VerboseLoggingEnabled Then AppLogger.Add(New FileLogger(LogLevel.Verbose)) Else AppLogger.Add(New FileLogger())
+        If App.Configuration.VerboseLoggingEnabled Then AppLogger.Add(New FileLogger(LogLevel.Debug)) Else AppLogger.Add(New FileLogger())
         MyBase.OnLoad(e)
         RestoreWindowState()
 
@@ -300,7 +300,7 @@ Public Class FrmMain
         ' s from the designer, or Core_Call_Duration seconds after an options change.
         tmrCoreCall.Enabled = False
         response = Nothing
-        If mCoreCtrl.LogPortalObservation(ObservationList, response) AndAlso response IsNot Nothing Then
+        If mCoreCtrl IsNot Nothing AndAlso mCoreCtrl.LogPortalObservation(ObservationList, response) AndAlso response IsNot Nothing Then
             For Each obsResponse As ScanObservationResponse In response.lstScanObsvResp
                 ' Every row is compared with every response entry, and all rows with a matching
                 ' number are updated. Cell indexes follow the designer column order: 0 No., 1 Tag,
@@ -325,8 +325,8 @@ Public Class FrmMain
                 Next
             Next
         End If
-        ' Replaced whether or not the call succeeded, so each batch is offered to the core service
-        ' at most once.
+        ' Replaced whether or not the call succeeded, or a core client existed, so each batch is
+        ' offered to the core service at most once.
         ObservationList = New List(Of Observation)()
     End Sub
 
@@ -379,7 +379,8 @@ Public Class FrmMain
     End Sub
 
     Private Sub dgvTagItems_Scroll(sender As Object, e As ScrollEventArgs) Handles dgvTagItems.Scroll
-        dgvScrollBar.Value = e.NewValue
+        ' Only vertical scrolls move the bar; a horizontal NewValue is a pixel offset.
+        If e.ScrollOrientation = ScrollOrientation.VerticalScroll Then dgvScrollBar.Value = e.NewValue
     End Sub
 
     ''' <summary>
@@ -435,7 +436,8 @@ Public Class FrmMain
     ''' <summary>
     ''' Compares the SHA-256 result of the entry with the stored value. Returns False on a wrong
     ''' entry, a cancel or an exception, and sets Cancelled only on cancel. Wrong and cancelled
-    ''' entries call SetUpRFIDReader here, so the caller just returns.
+    ''' entries rebuild the reader here (ShutdownRFIDReader, then SetUpRFIDReader), so the caller
+    ''' just returns.
     ''' </summary>
     Protected Function CheckPasswordEntry(EncryptedValidPassword As String, Optional ByRef Cancelled As Boolean = False) As Boolean
         Dim isValid As Boolean = False
@@ -446,10 +448,12 @@ Public Class FrmMain
                         isValid = True
                     Else
                         MessageBox.Show("[3464]", "[3502]", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        ShutdownRFIDReader()
                         SetUpRFIDReader()
                     End If
                 Else
                     Cancelled = True
+                    ShutdownRFIDReader()
                     SetUpRFIDReader()
                 End If
             End Using

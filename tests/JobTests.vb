@@ -260,6 +260,9 @@ Public Class JobTests
             Assert.Equal(4, portal.Form.dgvTagItems.FirstDisplayedScrollingRowIndex)
             GetType(DataGridView).GetMethod("OnScroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(portal.Form.dgvTagItems, {New ScrollEventArgs(ScrollEventType.ThumbPosition, 4, 2, ScrollOrientation.VerticalScroll)})
             Assert.Equal(2, portal.Form.dgvScrollBar.Value)
+            ' A horizontal scroll's pixel offset leaves the bar where it is.
+            GetType(DataGridView).GetMethod("OnScroll", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(portal.Form.dgvTagItems, {New ScrollEventArgs(ScrollEventType.ThumbPosition, 0, 500, ScrollOrientation.HorizontalScroll)})
+            Assert.Equal(2, portal.Form.dgvScrollBar.Value)
         End Using
     End Sub
 

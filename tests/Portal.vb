@@ -81,24 +81,26 @@ Public NotInheritable Class Portal
     End Sub
 
     ''' <summary>
-    ''' Takes the connection of the next reader control.
+    ''' Takes the connection of the next reader control, and returns it.
     ''' </summary>
-    Public Sub Accept()
+    Public Function Accept() As TcpClient
         WaitFor(Function() Reader.Pending(), "a reader control connects")
         mConnection = Reader.AcceptTcpClient()
         mWriter = New StreamWriter(mConnection.GetStream()) With {.AutoFlush = True}
-    End Sub
+        Return mConnection
+    End Function
 
     Public Sub DropReader()
         mConnection.Close()
     End Sub
 
     ''' <summary>
-    ''' True once the reader control has closed its connection.
+    ''' True once the reader control has closed its connection (the newest, where none is named).
     ''' </summary>
-    Public Function ReaderClosed() As Boolean
+    Public Function ReaderClosed(Optional connection As TcpClient = Nothing) As Boolean
         Dim buffer(0) As Byte
-        Return mConnection.Client.Poll(1000000, Net.Sockets.SelectMode.SelectRead) AndAlso mConnection.Client.Receive(buffer) = 0
+        If connection Is Nothing Then connection = mConnection
+        Return connection.Client.Poll(1000000, Net.Sockets.SelectMode.SelectRead) AndAlso connection.Client.Receive(buffer) = 0
     End Function
 
     ''' <summary>
@@ -169,9 +171,10 @@ Public NotInheritable Class Portal
 
     ''' <summary>
     ''' Menu, Options..., the password typed and OK (Cancel where typed is Nothing); answer then
-    ''' works the Options dialog. Returns once the dialogs are closed and the reader is rebuilt.
+    ''' works the Options dialog. Returns once the dialogs are closed and the rebuilt reader is
+    ''' connected (unless told not to wait), with its connection.
     ''' </summary>
-    Public Sub OpenOptions(answer As Action(Of FrmOptions), Optional typed As String = Password)
+    Public Function OpenOptions(answer As Action(Of FrmOptions), Optional typed As String = Password, Optional waitForReader As Boolean = True) As TcpClient
         WhenShown(Of FrmEnterPassword)(Sub(frm)
                                            frm.txtPassword.Text = typed
                                            If typed Is Nothing Then frm.btnCancel.PerformClick() Else frm.btnOK.PerformClick()
@@ -179,8 +182,8 @@ Public NotInheritable Class Portal
         If answer IsNot Nothing Then WhenShown(answer)
         Form.btnMenu.PerformClick()
         Form.mnuOptions.PerformClick()
-        Accept()
-    End Sub
+        Return If(waitForReader, Accept(), Nothing)
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Form IsNot Nothing AndAlso Not Form.IsDisposed Then

@@ -1,3 +1,6 @@
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports RenleTro.CabineTrack.Syritec.Core
 Imports RenleTro.Logger
 Imports RenleTro.Utility
 
@@ -98,10 +101,50 @@ Public Class RuleTests
                                             End Sub)
             Dim caption As String = Nothing
             Portal.WhenMessageShown(Sub(text, shownCaption) caption = shownCaption)
-            portal.OpenOptions(Nothing, "wrong")
+            ' Both rebuild the reader: the control before each is shut down.
+            Dim first As TcpClient = portal.Accept()
+            Dim second As TcpClient = portal.OpenOptions(Nothing, "wrong")
             Assert.Equal("[3502]", caption)
+            Assert.True(portal.ReaderClosed(first))
             portal.OpenOptions(Nothing, Nothing)
             Assert.False(opened)
+            Assert.True(portal.ReaderClosed(second))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CoreCall_WithNoCoreClientAfterAnEndpointChangeDropsTheBatch()
+        Using portal As New Portal()
+            portal.Start()
+            portal.Form.tmrCoreCall.Interval = 60000
+            portal.Send(Portal.Tag(1, 1) & " 1 -50")
+            Portal.WaitFor(Function() portal.Form.tmrCoreCall.Enabled, "the batch waits for Core")
+            ' With the reader gone, no new Core client is made after the old one is torn down.
+            portal.OpenOptions(Sub(frm)
+                                   frm.txtCoreEndpointName.Text = "netTcp_Spare"
+                                   portal.Reader.Stop()
+                                   frm.btnOK.PerformClick()
+                               End Sub, waitForReader:=False)
+            portal.Form.tmrCoreCall.Interval = 100
+            Portal.WaitFor(Function() Not portal.Form.tmrCoreCall.Enabled, "the core call runs")
+            Dim observations As List(Of Observation) = CType(GetType(FrmMain).GetField("ObservationList", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(portal.Form), List(Of Observation))
+            Assert.Empty(observations)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VerboseLogging_OnAtStartWritesEachLineOnceAndTurnsOff()
+        Using portal As New Portal(Sub(config) config.VerboseLoggingEnabled = True)
+            Dim verboseLines As Func(Of Integer) = Function() If(File.Exists(FileLogger.LogFile), File.ReadAllLines(FileLogger.LogFile).Count(Function(l) l.Contains(" Verbose [4190]: ")), 0)
+            Dim before As Integer = verboseLines()
+            portal.Start()
+            Assert.Equal(before + 1, verboseLines())
+            portal.OpenOptions(Sub(frm)
+                                   frm.cbEnableVerboseLogging.Checked = False
+                                   frm.btnCancel.PerformClick()
+                               End Sub)
+            Portal.Pump(1000)
+            Assert.Equal(before + 1, verboseLines())
         End Using
     End Sub
 
