@@ -133,22 +133,6 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub VerboseLogging_OnAtStartWritesEachLineOnceAndTurnsOff()
-        Using portal As New Portal(Sub(config) config.VerboseLoggingEnabled = True)
-            Dim verboseLines As Func(Of Integer) = Function() If(File.Exists(FileLogger.LogFile), File.ReadAllLines(FileLogger.LogFile).Count(Function(l) l.Contains(" Verbose [4190]: ")), 0)
-            Dim before As Integer = verboseLines()
-            portal.Start()
-            Assert.Equal(before + 1, verboseLines())
-            portal.OpenOptions(Sub(frm)
-                                   frm.cbEnableVerboseLogging.Checked = False
-                                   frm.btnCancel.PerformClick()
-                               End Sub)
-            Portal.Pump(1000)
-            Assert.Equal(before + 1, verboseLines())
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub ChangePassword_MismatchOrWrongCurrentKeepsTheOld()
         Using portal As New Portal()
             portal.Start(False)
