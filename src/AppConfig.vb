@@ -162,62 +162,62 @@ Public Class AppConfig
     Public Sub SetDefaults()
         Bounds = DefaultBounds
         WindowState = DefaultWindowState
-        InstalledResourceCode = "VszE3PyWU0sG/AwIowG+JPE7SRSE1dmElTzA26m7uJo="
+        InstalledResourceCode = DefaultInstalledResourceCode
         PortalObservationsPurgeDays = DefaultPortalObservationsPurgeDays
         ObservationLogPurgeDays = DefaultObservationLogPurgeDays
         VerboseLoggingEnabled = DefaultVerboseLoggingEnabled
-        PlantCode = "Oklahoma City"
-        PlantValue = 1
-        LineCode = "Recode"
-        LineValue = 5
-        SKUCode = ""
-        GTINValue = 0
+        PlantCode = DefaultPlantCode
+        PlantValue = DefaultPlantValue
+        LineCode = DefaultLineCode
+        LineValue = DefaultLineValue
+        SKUCode = DefaultSKUCode
+        GTINValue = DefaultGTINValue
 
-        CoreEndPointName = "netTcp_CoreMain"
+        CoreEndPointName = DefaultCoreEndPointName
         PrinterIPAddress = "172.16.0.21"
         MessageTimeOut_Seconds = 10
         ' VB reads date literals as month/day/year on every machine, whatever its culture.
         CurrentDate = #12/14/2021#
-        Impinj_Reader_Address = "172.16.0.21"
-        RFID_ReaderMode = "AutoSet"
-        RFID_SearchMode = "Dual_Target"
-        RFID_Session = "Session1"
-        RFID_ROSpecTriggerDuration = 10
-        Core_Call_Duration = "000"
+        Impinj_Reader_Address = DefaultImpinj_Reader_Address
+        RFID_ReaderMode = DefaultRFID_ReaderMode
+        RFID_SearchMode = DefaultRFID_SearchMode
+        RFID_Session = DefaultRFID_Session
+        RFID_ROSpecTriggerDuration = DefaultRFID_ROSpecTriggerDuration
+        Core_Call_Duration = DefaultCore_Call_Duration
         ' The reset and call counters are kept as three-digit text starting at "000", not as
         ' numbers.
         Portal_Reset_Count = "000"
         Time_Reset_Count = "000"
         RescanResetTmr = DefaultRescanResetTmr
-        Tags_Read_Count = 0
+        Tags_Read_Count = DefaultTags_Read_Count
         Previous_Time_Interval = DefaultPrevious_Time_Interval
 
-        Portal_Name = "Portal Scan"
-        View_Font_Size = "Medium"
+        Portal_Name = DefaultPortal_Name
+        View_Font_Size = DefaultView_Font_Size
         ' All four antennas start enabled with the same power and sensitivity and the user id
         ' "AUTO".
-        Ant1TxPower_dBm = 22
-        Ant1RxSens_dBm = -70
+        Ant1TxPower_dBm = DefaultAntTxPower_dBm
+        Ant1RxSens_dBm = DefaultAntRxSens_dBm
         Ant1Enabled = True
         Ant1UserId = "AUTO"
-        Ant2TxPower_dBm = 22
-        Ant2RxSens_dBm = -70
+        Ant2TxPower_dBm = DefaultAntTxPower_dBm
+        Ant2RxSens_dBm = DefaultAntRxSens_dBm
         Ant2Enabled = True
         Ant2UserId = "AUTO"
-        Ant3TxPower_dBm = 22
-        Ant3RxSens_dBm = -70
+        Ant3TxPower_dBm = DefaultAntTxPower_dBm
+        Ant3RxSens_dBm = DefaultAntRxSens_dBm
         Ant3Enabled = True
         Ant3UserId = "AUTO"
-        Ant4TxPower_dBm = 22
-        Ant4RxSens_dBm = -70
+        Ant4TxPower_dBm = DefaultAntTxPower_dBm
+        Ant4RxSens_dBm = DefaultAntRxSens_dBm
         Ant4Enabled = True
         Ant4UserId = "AUTO"
 
-        TagRemoveFromList = 300
-        DuplicateTagRead = 300
-        OverrideProduct = False
+        TagRemoveFromList = DefaultTagRemoveFromList
+        DuplicateTagRead = DefaultDuplicateTagRead
+        OverrideProduct = DefaultOverrideProduct
 
-        RFID_ScanTime_Sec = 300 'Time allowed for RFD to re-scan tag.
+        RFID_ScanTime_Sec = DefaultRFID_ScanTime_Sec 'Time allowed for RFD to re-scan tag.
         WriteTimeOut_sec = DefaultWriteTimeOut_sec
     End Sub
 
