@@ -171,11 +171,11 @@ Public Class FrmOptions
                 txtNewPassword1.Text = Nothing
                 txtNewPassword2.Text = Nothing
             Else
-                BigMessageBox.Show("New password does not match", "Security", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+                BigMessageBox.Show("New password does not match", "Security", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
 
         Else
-            BigMessageBox.Show("Current password is incorrect.", "Security", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("Current password is incorrect.", "Security", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 
     End Sub
@@ -264,97 +264,97 @@ Public Class FrmOptions
         ' The checks run in this order and only the first failing field is reported. The order
         ' here, not the order in LoadControls, decides which error the user sees.
         If Not MValidator.IsControlValid(txtCoreEndpointName) Then
-            BigMessageBox.Show("Please enter a valid Host / IP for the Access API Core Endpoint", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("Please enter a valid Host / IP for the Access API Core Endpoint", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' TabPages looks the page up by its Name, so renaming a tab page breaks these lookups.
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabGeneral")
             txtCoreEndpointName.Select()
         ElseIf Not MValidator.IsControlValid(txtTimeResetCounter) Then
-            BigMessageBox.Show("The number of time reset attempts must be s number within the range (0 - 999999)", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The number of time reset attempts must be s number within the range (0 - 999999)", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabGeneral")
             txtTimeResetCounter.Select()
         ElseIf Not MValidator.IsControlValid(txtPortalResetCounter) Then
-            BigMessageBox.Show("The number of portal reset attempts mustbe s number within the range (0 - 999999)", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The number of portal reset attempts mustbe s number within the range (0 - 999999)", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabGeneral")
             txtPortalResetCounter.Select()
 
 
         ElseIf Not MValidator.IsControlValid(txtRescanResetTimer) Then
-            BigMessageBox.Show("The number of milliseconds required for a rescan must be an integer greater than zero.", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The number of milliseconds required for a rescan must be an integer greater than zero.", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabGeneral")
             txtRescanResetTimer.Select()
 
         ElseIf Not MValidator.IsControlValid(txtCoreCallDuration) Then
-            BigMessageBox.Show(" The duration of core calls must be a numberin the range (0 - 999999)", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show(" The duration of core calls must be a numberin the range (0 - 999999)", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabGeneral")
             txtCoreCallDuration.Select()
 
         ElseIf Not MValidator.IsControlValid(txtPortalName) Then
-            BigMessageBox.Show("Please enter a valid name for this portal.", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("Please enter a valid name for this portal.", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabGeneral")
             txtPortalName.Select()
 
         ElseIf Not MValidator.IsControlValid(txtAnt1RFIDPower) Then
-            BigMessageBox.Show("The power setting for antenna one must be between 10 and 32.5", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The power setting for antenna one must be between 10 and 32.5", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtAnt1RFIDPower.Select()
 
         ElseIf Not MValidator.IsControlValid(txtAnt2RFIDPower) Then
-            BigMessageBox.Show("The power setting for antenna two must be between 10 and 32.5", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The power setting for antenna two must be between 10 and 32.5", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtAnt2RFIDPower.Select()
 
         ElseIf Not MValidator.IsControlValid(txtAnt3RFIDPower) Then
-            BigMessageBox.Show("The power setting for antenna three must be between 10 and 32.5", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The power setting for antenna three must be between 10 and 32.5", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtAnt3RFIDPower.Select()
 
         ElseIf Not MValidator.IsControlValid(txtAnt4RFIDPower) Then
-            BigMessageBox.Show("The power setting for antenna four must be between 10 and 32.5", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The power setting for antenna four must be between 10 and 32.5", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtAnt4RFIDPower.Select()
 
         ElseIf Not MValidator.IsControlValid(txtAnt1RxSensitivity) Then
-            BigMessageBox.Show("The RF sensivity for antenna one must be between -80 and -30", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The RF sensivity for antenna one must be between -80 and -30", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtAnt1RxSensitivity.Select()
 
         ElseIf Not MValidator.IsControlValid(txtAnt2RxSensitivity) Then
-            BigMessageBox.Show("The RF sensivity for antenna two must be between -80 and -30", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The RF sensivity for antenna two must be between -80 and -30", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtAnt2RxSensitivity.Select()
 
         ElseIf Not MValidator.IsControlValid(txtAnt3RxSensitivity) Then
-            BigMessageBox.Show("The RF sensivity for antenna three must be between -80 and -30", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The RF sensivity for antenna three must be between -80 and -30", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtAnt3RxSensitivity.Select()
 
         ElseIf Not MValidator.IsControlValid(txtAnt4RxSensitivity) Then
-            BigMessageBox.Show("The RF sensivity for antenna four must be between -80 and -30", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The RF sensivity for antenna four must be between -80 and -30", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtAnt4RxSensitivity.Select()
 
         ElseIf Not MValidator.IsControlValid(txtReaderIP) Then
-            BigMessageBox.Show("The impinj reader will not work unless it has a valid IP Address.", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The impinj reader will not work unless it has a valid IP Address.", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtReaderIP.Select()
 
         ElseIf Not MValidator.IsControlValid(txtUserId1) Then
-            BigMessageBox.Show("The impinj reader will not work unless all 4 user codes are set", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The impinj reader will not work unless all 4 user codes are set", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtUserId1.Select()
 
         ElseIf Not MValidator.IsControlValid(txtUserId2) Then
-            BigMessageBox.Show("The impinj reader will not work unless all 4 user codes are set", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The impinj reader will not work unless all 4 user codes are set", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtUserId2.Select()
 
         ElseIf Not MValidator.IsControlValid(txtUserId3) Then
-            BigMessageBox.Show("The impinj reader will not work unless all 4 user codes are set", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The impinj reader will not work unless all 4 user codes are set", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtUserId3.Select()
 
         ElseIf Not MValidator.IsControlValid(txtUserId4) Then
-            BigMessageBox.Show("The impinj reader will not work unless all 4 user codes are set", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            BigMessageBox.Show("The impinj reader will not work unless all 4 user codes are set", "Validation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbcPanels.SelectedTab = tbcPanels.TabPages("tabRFIDReader")
             txtUserId4.Select()
 

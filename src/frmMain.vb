@@ -247,7 +247,7 @@ Public Class FrmMain
         If mReaderCanError Then
             tmrReaderStartupExpire.Enabled = False
             AppLogger.LogMsg(LogLevel.Verbose, "[2490]")
-            RenleTro.Windows.Forms.BigMessageBox.Show("[2562]", "[2622]", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+            RenleTro.Windows.Forms.BigMessageBox.Show("[2562]", "[2622]", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             If Not mRFIDCtrl.IsConnected Then
                 lblReaderStatus.Text = String.Format(lblReaderStatus.Tag.ToString(), "[2650]")
                 lblReaderStatus.BackColor = Color.Red
@@ -267,7 +267,7 @@ Public Class FrmMain
 
     Private Sub tmrAntennaIDReset_Tick(sender As Object, e As EventArgs) Handles tmrAntennaIDReset.Tick
         tmrAntennaIDReset.Enabled = False
-        RenleTro.Windows.Forms.BigMessageBox.Show("[2942]", "[3260]", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions))
+        RenleTro.Windows.Forms.BigMessageBox.Show("[2942]", "[3260]", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
     End Sub
 
     ''' <summary>

@@ -7,7 +7,7 @@ Imports System.Windows.Forms
 Namespace RenleTro.Windows.Forms
 
     Public NotInheritable Class BigMessageBox
-        Public Shared Function Show(text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon, defaultButton As MessageBoxDefaultButton, options As MessageBoxOptions) As DialogResult
+        Public Shared Function Show(text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon, Optional defaultButton As MessageBoxDefaultButton = MessageBoxDefaultButton.Button1, Optional options As MessageBoxOptions = 0) As DialogResult
             Return MessageBox.Show(text, caption, buttons, icon, defaultButton, options)
         End Function
     End Class
