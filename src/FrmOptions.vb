@@ -162,7 +162,7 @@ Public Class FrmOptions
         If RenleTro.Utility.Security.EncryptStringSHA256(txtCurrentPassword.Text) = App.Configuration.InstalledResourceCode Then
 
             If txtNewPassword1.Text = txtNewPassword2.Text Then
-                App.Configuration.InstalledResourceCode = RenleTro.Utility.Security.EncryptStringSHA256(txtNewPassword1.Text).ToString
+                App.Configuration.InstalledResourceCode = RenleTro.Utility.Security.EncryptStringSHA256(txtNewPassword1.Text)
                 ' The password is saved here at once, apart from OK, so Cancel does not undo a
                 ' password change.
                 App.Configuration.Write()

@@ -204,7 +204,7 @@ Public Class FrmMain
                     ' (about 24.8 days) overflows.
                     resetSpan = TimeSpan.ParseExact(App.Configuration.Portal_Reset_Count, New String() {"[2378]", "[2394]"}, CultureInfo.InvariantCulture)
                     resetSeconds = CLng(resetSpan.TotalSeconds)
-                    tmrPortalReset.Interval = Integer.Parse(CStr(resetSeconds)) * 1000
+                    tmrPortalReset.Interval = CInt(resetSeconds) * 1000
                 End If
                 If oldCallDuration <> App.Configuration.Core_Call_Duration Then
                     ' Whole seconds; non-numeric text throws FormatException into the Catch.
@@ -294,12 +294,11 @@ Public Class FrmMain
     End Sub
 
     Private Sub tmrCoreCall_Tick(sender As Object, e As EventArgs) Handles tmrCoreCall.Tick
-        Dim response As lstScanObservationResponse
+        Dim response As lstScanObservationResponse = Nothing
         ' Runs once per enable. tmrPrepTagsForCore enables it whenever it queues an observation,
         ' and each accepted read restarts it. The batch goes out one Interval after reads stop: 10
         ' s from the designer, or Core_Call_Duration seconds after an options change.
         tmrCoreCall.Enabled = False
-        response = Nothing
         If mCoreCtrl IsNot Nothing AndAlso mCoreCtrl.LogPortalObservation(ObservationList, response) AndAlso response IsNot Nothing Then
             For Each obsResponse As ScanObservationResponse In response.lstScanObsvResp
                 ' Every row is compared with every response entry, and all rows with a matching
@@ -405,7 +404,7 @@ Public Class FrmMain
         ' A text that matches neither format is logged and leaves the designer Interval.
         Try
             Dim resetSeconds As Long = CLng(TimeSpan.ParseExact(App.Configuration.Portal_Reset_Count, New String() {"[2378]", "[2394]"}, CultureInfo.InvariantCulture).TotalSeconds)
-            tmrPortalReset.Interval = Integer.Parse(CStr(resetSeconds)) * 1000
+            tmrPortalReset.Interval = CInt(resetSeconds) * 1000
         Catch ex As Exception
             AppLogger.LogMsg(LogLevel.RuntimeError, "FrmMain.RestoreWindowState", ex)
         End Try
@@ -647,7 +646,7 @@ Public Class FrmMain
 
     Private Sub RFIDCtrl_StatusChange(sender As LLRPControl, state As LLRPControl.CtrlState)
         Dim isConnected As Boolean
-        Dim procsArr As Array
+        Dim procsArr As Process()
         Try
             If Me.InvokeRequired Then
                 Me.BeginInvoke(New LLRPControl.StatusChangeDelegate(AddressOf RFIDCtrl_StatusChange), New Object() {sender, state})
@@ -694,18 +693,15 @@ Public Class FrmMain
     ''' gblCoreStatus is True, so reads made before the core service authenticates are dropped.
     ''' </summary>
     Private Sub RFIDCtrl_TagsObserved(sender As Object, tags As ArrayList)
-        Dim activity As LLRPControl.TagActivity
+        Dim activity As LLRPControl.TagActivity = Nothing
         Dim tagData As Tag128
         Dim status As TagManager.TagStatus
-        activity = Nothing
         Try
             If Me.InvokeRequired Then
                 Me.BeginInvoke(New LLRPControl.TagObservedDelegate(AddressOf RFIDCtrl_TagsObserved), New Object() {sender, tags})
             Else
-                tagData = Nothing
                 If tags.Count > 0 And gblCoreStatus Then
                     For Each activity In tags
-                        status = TagManager.TagStatus.New
                         ' Every tag goes through the TagManager, including ones skipped below as
                         ' bad tags.
                         status = mTagMgr.AddTag(activity.EPCTag.GetHexStringFull())
