@@ -71,8 +71,6 @@ Public Class FrmMain
         elog = New EventLog(EVENTLOGGER_LOGNAME) With {.Source = EVENTLOGGER_SOURCE}
         AppLogger.Add(New WindowsEventLogLogger(LogLevel.Verbose, EVENTLOGGER_SOURCE, "[1966]"))
         Try
-            If App.Configuration.VerboseLoggingEnabled Then AppLogger.Add(New FileLogger(LogLevel.Debug)) Else AppLogger.Add(New FileLogger())
-
             SetUpRFIDReader()
 
             'sets the amount of time that must elapse (in millisecionds) with a tag considered new 
